@@ -23,6 +23,7 @@ Public Class Form1Tests
     Private ReadOnly mForm As New Form1
     Private ReadOnly mStartDirectory As String = Environment.CurrentDirectory
     Private ReadOnly mFolder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+    Private ReadOnly mProgramFolder As String = AppDomain.CurrentDomain.BaseDirectory
 
     Public Sub New()
         Directory.CreateDirectory(mFolder)
@@ -34,7 +35,7 @@ Public Class Form1Tests
         Environment.CurrentDirectory = mStartDirectory
         Directory.Delete(mFolder, True)
         For Each installed As String In {"BasicClickOnceApp.application", "published.txt"}
-            File.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, installed))
+            File.Delete(Path.Combine(mProgramFolder, installed))
         Next
     End Sub
 
@@ -59,15 +60,15 @@ Public Class Form1Tests
         Publish("1.0.0.0", "1.0.1.0")
         File.WriteAllText(Path.Combine(mFolder, "published.txt"), "new")
         Assert.Equal("Update is complete. Please restart the application.", ClickUpdate())
-        Assert.Equal("new", File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "published.txt")))
-        Assert.Contains("1.0.1.0", File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "BasicClickOnceApp.application")))
+        Assert.Equal("new", File.ReadAllText(Path.Combine(mProgramFolder, "published.txt")))
+        Assert.Contains("1.0.1.0", File.ReadAllText(Path.Combine(mProgramFolder, "BasicClickOnceApp.application")))
     End Sub
 
     <Fact>
     Public Sub UpdateWithTheSameVersionFindsNone()
         Publish("1.0.1.0", "1.0.1.0")
         Assert.Equal("There are no updates available", ClickUpdate())
-        Assert.False(File.Exists(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "published.txt")))
+        Assert.False(File.Exists(Path.Combine(mProgramFolder, "published.txt")))
     End Sub
 
     <Fact>
@@ -78,7 +79,7 @@ Public Class Form1Tests
     ' Writes the installed deployment manifest beside the program and the published one in mFolder.
     Private Sub Publish(ByVal installedVersion As String, ByVal publishedVersion As String)
         Dim published As String = Path.Combine(mFolder, "BasicClickOnceApp.application")
-        File.WriteAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "BasicClickOnceApp.application"), Manifest(installedVersion, published))
+        File.WriteAllText(Path.Combine(mProgramFolder, "BasicClickOnceApp.application"), Manifest(installedVersion, published))
         File.WriteAllText(published, Manifest(publishedVersion, published))
     End Sub
 
