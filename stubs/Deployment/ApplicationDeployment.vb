@@ -14,14 +14,19 @@ Namespace System.Deployment.Application
             mManifest = manifest
         End Sub
 
+        Public Shared ReadOnly Property IsNetworkDeployed() As Boolean
+            Get
+                Return Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory, "*.application").Length > 0
+            End Get
+        End Property
+
         Public Shared ReadOnly Property CurrentDeployment() As ApplicationDeployment
             Get
-                Dim folder As String = AppDomain.CurrentDomain.BaseDirectory
-                Dim manifests As String() = Directory.GetFiles(folder, "*.application")
-                If manifests.Length = 0 Then
+                If Not IsNetworkDeployed Then
                     Throw New InvalidOperationException("The application was not installed through ClickOnce.")
                 End If
-                Return New ApplicationDeployment(folder, manifests(0))
+                Dim folder As String = AppDomain.CurrentDomain.BaseDirectory
+                Return New ApplicationDeployment(folder, Directory.GetFiles(folder, "*.application")(0))
             End Get
         End Property
 

@@ -72,8 +72,8 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub UpdateWithoutDeploymentManifestThrows()
-        Assert.Throws(Of InvalidOperationException)(Sub() mForm.mUpdateButton.PerformClick())
+    Public Sub UpdateWithoutDeploymentManifestFindsNone()
+        Assert.Equal("There are no updates available", ClickUpdate())
     End Sub
 
     ' Writes the installed deployment manifest beside the program and the published one in mFolder.
